@@ -19,7 +19,7 @@ Partial Public Class Solo2025Noyau
 
         AideSaisieInstallation.Visible = False
         DataGridAffichage.Rows.Add(13)
-        DataGridBesoins.Rows.Add(11)
+        DataGridBesoins.Rows.Add(12)
 
         ' Default folders are taken relative to the working directory at load time.
         OpenFileDialog_FichierBesoins.InitialDirectory = Directory.GetCurrentDirectory & "\BesoinsECS"

@@ -544,6 +544,7 @@ Partial Class Solo2025Noyau
         '
         'DataGridBesoins
         '
+        Me.DataGridBesoins.AllowUserToAddRows = False
         Me.DataGridBesoins.AllowUserToResizeColumns = False
         Me.DataGridBesoins.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DataGridBesoins.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
