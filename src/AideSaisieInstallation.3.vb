@@ -186,8 +186,9 @@ Partial Public Class AideSaisieInstallation
                 writer.WriteLine("Piscine_Echangeur=" & Piscine_Echangeur)
                 writer.WriteLine("Piscine_PuissEchSpe=" & Piscine_PuissEchSpe)
             End Using
-            ' Runs only after the Using block has flushed and closed the file.
-            Form.ActiveForm.Dispose()
+            ' Runs only after the Using block has flushed and closed the file. The helper closes
+            ' itself, and its button opens a fresh one.
+            Me.Close()
         End If
     End Sub
     Private Sub AideSaisieInstallation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
