@@ -412,9 +412,11 @@ Partial Public Class Solo2025Noyau
 
         ' The order matters: Calcul_K_Global reads Kcapt set here, and
         ' Calcul_Efficacite_Boucle_Primaire reads K set by Calcul_K_Global.
+        ' Calcul_KEch_ET reads SCapt, also set by Calcul_K_Global.
         Calcul_B_K_Capteur()
         Calcul_DS_Ballon()
         Calcul_K_Global()
+        Calcul_KEch_ET()
         Calcul_Efficacite_Boucle_Primaire()
 
     End Sub
