@@ -124,3 +124,16 @@ Friend Module Aide
         Return c
     End Function
 End Module
+
+' Base des tests qui ouvrent la fenêtre principale, puis la referment avec toutes les autres.
+Public MustInherit Class AvecFenetre
+    Protected f As Form
+
+    <SetUp> Sub Ouvrir()
+        f = FenetrePrincipale()
+    End Sub
+
+    <TearDown> Sub Fermer()
+        For Each o In Application.OpenForms.Cast(Of Form).ToArray() : o.Dispose() : Next
+    End Sub
+End Class

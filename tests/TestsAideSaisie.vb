@@ -1,14 +1,6 @@
 ' L'aide à la saisie d'une installation, ouverte par le bouton de la fenêtre principale.
 Public Class TestsAideSaisie
-    Private f As Form
-
-    <SetUp> Sub Ouvrir()
-        f = FenetrePrincipale()
-    End Sub
-
-    <TearDown> Sub Fermer()
-        For Each o In Application.OpenForms.Cast(Of Form).ToArray() : o.Dispose() : Next
-    End Sub
+    Inherits AvecFenetre
 
     Private Function OuvrirAide() As Form
         Ctl(Of Button)(f, "AideSaisie").PerformClick()

@@ -1,14 +1,6 @@
 ' Les tâches de la fenêtre principale Solo2025Noyau, par ses boutons, et les règles du calcul.
 Public Class TestsNoyau
-    Private f As Form
-
-    <SetUp> Sub Ouvrir()
-        f = FenetrePrincipale()
-    End Sub
-
-    <TearDown> Sub Fermer()
-        For Each o In Application.OpenForms.Cast(Of Form).ToArray() : o.Dispose() : Next
-    End Sub
+    Inherits AvecFenetre
 
     Private Function Grille(nom As String) As DataGridView
         Return Ctl(Of DataGridView)(f, nom)
