@@ -96,12 +96,12 @@ Friend Module Aide
     End Function
 
     ' Fichier météo EPW : 8 lignes d'en-tête et 8760 heures d'un climat régulier calculé ici.
-    Function Meteo(nom As String, latitude As Single, Optional heures As Integer = 8760) As String
+    Function Meteo(nom As String, latitude As Single) As String
         Dim lignes As New List(Of String) From {
             String.Format(Inv, "LOCATION,Essai,,FRA,Calcul,000000,{0},5.5,1.0,200", latitude)}
         For i = 1 To 7 : lignes.Add("ENTETE " & i) : Next
         Dim lat = latitude * Math.PI / 180
-        For h = 0 To heures - 1
+        For h = 0 To 8759
             Dim jour = h \ 24 + 1, heure = h Mod 24
             Dim dec = 23.45 * Math.PI / 180 * Math.Sin(2 * Math.PI * (284 + jour) / 365)
             Dim sinH = Math.Sin(lat) * Math.Sin(dec) + Math.Cos(lat) * Math.Cos(dec) * Math.Cos((heure - 12) * Math.PI / 12)

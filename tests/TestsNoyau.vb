@@ -129,16 +129,19 @@ Public Class TestsNoyau
         StringAssert.Contains("VarianteCalcul =0" & vbCrLf, Synthese())
     End Sub
 
-    ' Le code de CalculSolo : piscine en centaines, stockage en dizaines, bouclage en unités.
-    <TestCase("VariantePiscine=2", 200, 10), TestCase("VarianteBouclage=3", 3, 12), TestCase("VarianteStockage=1", 10, 9)>
-    Sub CalculPrincipal_CodeDeVariante(variante As String, code As Integer, colonneBesoin As Integer)
-        Calculer(45)
-        Dim seul = Cellule(12, 13)
-        Calculer(45, variante)
-        StringAssert.Contains("VarianteCalcul =" & code & vbCrLf, Synthese())
-        Assert.Greater(Cellule(12, colonneBesoin), 0)
-        Assert.AreNotEqual(seul, Cellule(12, 13))
-        Assert.That(Cellule(12, 14), [Is].InRange(0.01, 1))
+    ' Le code de CalculSolo : piscine en centaines, stockage en dizaines, bouclage en unités, le
+    ' bouclage 1 compté comme 0. Chaque code remplit le tableau par son propre calcul : seuls 012,
+    ' 111, 112 et 212 reprennent celui de 010, 110, 110 et 210.
+    <Test> Sub CalculPrincipal_CodesDeVariante()
+        Dim esu As New Dictionary(Of Integer, Single)
+        For Each code In {0, 2, 3, 10, 12, 13, 100, 102, 103, 110, 111, 112, 113, 200, 202, 203, 210, 212, 213, 300}
+            Calculer(45, "VariantePiscine=" & code \ 100, "VarianteStockage=" & code \ 10 Mod 10, "VarianteBouclage=" & code Mod 10)
+            StringAssert.Contains("VarianteCalcul =" & If(code = 111, 110, code) & vbCrLf, Synthese(), "code " & code)
+            Assert.That(Cellule(12, 14), [Is].InRange(0.01, 1), "FSAV du code " & code)
+            esu(code) = Cellule(12, 13)
+        Next
+        Assert.AreEqual(16, esu.Values.Distinct().Count())
+        Assert.AreEqual({esu(10), esu(110), esu(110), esu(210)}, {esu(12), esu(111), esu(112), esu(212)})
     End Sub
 
     <Test> Sub CalculPrincipal_EchangeurDuStockageET()
