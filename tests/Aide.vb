@@ -9,8 +9,11 @@ Friend Module Aide
     Private Const Tous As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly
     Private ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
 
-    ' Crée la fenêtre principale comme My.MyApplication.OnCreateMainForm, puis l'affiche (Load).
+    ' Crée la fenêtre principale comme My.MyApplication.OnCreateMainForm, puis l'affiche (Load),
+    ' depuis le dossier des essais, qui tient les quatre dossiers où s'ouvrent ses boîtes de dialogue.
     Function FenetrePrincipale() As Form
+        Directory.SetCurrentDirectory(Directory.CreateDirectory(Chemin("")).FullName)
+        For Each d In {"Installations", "BesoinsECS", "Climats", "Capteurs"} : Directory.CreateDirectory(d) : Next
         Dim typeApp = GetType(Solo2025Noyau).Assembly.GetType("Solo2025.My.MyApplication")
         Dim app = Activator.CreateInstance(typeApp, True)
         typeApp.GetMethod("OnCreateMainForm", Tous).Invoke(app, Nothing)
