@@ -492,8 +492,8 @@ Public Module Utilitaires
 
                         Try
                             valeurIrradGlob = CSng(Tableau(numligne - 2, 2))
-                            If Temperature < 0 Then message = "ErreurSurColonneIrradGlob"
-                            If Temperature > 1200 Then message = "ErreurSurColonneIrradGlob"
+                            If valeurIrradGlob < 0 Then message = "ErreurSurColonneIrradGlob"
+                            If valeurIrradGlob > 1200 Then message = "ErreurSurColonneIrradGlob"
                             IrradGlobTot = IrradGlobTot + valeurIrradGlob
                         Catch ex As Exception
                             message = "ErreurSurColonneIrradGlob"
@@ -501,16 +501,16 @@ Public Module Utilitaires
 
                         Try
                             valeurIrradDif = CSng(Tableau(numligne - 2, 3))
-                            If Temperature < 0 Then message = "ErreurSurColonneIrradDiffus"
-                            If Temperature > 1200 Then message = "ErreurSurColonneIrradDiffus"
+                            If valeurIrradDif < 0 Then message = "ErreurSurColonneIrradDiffus"
+                            If valeurIrradDif > 1200 Then message = "ErreurSurColonneIrradDiffus"
                         Catch ex As Exception
                             message = "ErreurSurColonneIrradDiffus"
                         End Try
 
                         Try
                             valeurTempExt = CSng(Tableau(numligne - 2, 4))
-                            If Temperature < -15 Then message = "ErreurSurColonneTempExt"
-                            If Temperature > 35 Then message = "ErreurSurColonneTempExt"
+                            If valeurTempExt < -15 Then message = "ErreurSurColonneTempExt"
+                            If valeurTempExt > 35 Then message = "ErreurSurColonneTempExt"
                             TempExtMoy = TempExtMoy + valeurTempExt
                         Catch ex As Exception
                             message = "ErreurSurColonneTempExt"
@@ -518,18 +518,16 @@ Public Module Utilitaires
 
                         Try
                             valeurHumidite = CSng(Tableau(numligne - 2, 5))
-                            ' Manque encore la limite basse et haute a tester
-                            If Temperature < 0 Then message = "ErreurSurColonneHumRelat"
-                            If Temperature > 100 Then message = "ErreurSurColonneHumRelat"
+                            If valeurHumidite < 0 Then message = "ErreurSurColonneHumRelat"
+                            If valeurHumidite > 100 Then message = "ErreurSurColonneHumRelat"
                         Catch ex As Exception
                             message = "ErreurSurColonneHumRelat"
                         End Try
 
                         Try
                             valeurTempEauFroide = CSng(Tableau(numligne - 2, 6))
-                            ' Manque encore la limite basse et haute a tester
-                            If Temperature < 0 Then message = "ErreurSurColonneTempEauFroide"
-                            If Temperature > 30 Then message = "ErreurSurColonneTempEauFroide"
+                            If valeurTempEauFroide < 0 Then message = "ErreurSurColonneTempEauFroide"
+                            If valeurTempEauFroide > 30 Then message = "ErreurSurColonneTempEauFroide"
                         Catch ex As Exception
                             message = "ErreurSurColonneTempEauFroide"
                         End Try

@@ -15,10 +15,10 @@ Public Class TestsUtilitaires
     End Sub
 
     ' Fichier météo tabulé : en-tête "ville, latitude", puis les heures 0 à 8760.
-    Private Function MeteoTabulee(nom As String, latitude As String, heures As Integer, Optional heureFausse As Integer = -1) As String
+    Private Function MeteoTabulee(nom As String, latitude As String, heures As Integer, Optional heureFausse As Integer = -1, Optional tempExt As Integer = 10) As String
         Dim lignes As New List(Of String) From {"Ville" & vbTab & latitude}
         For h = 0 To heures - 1
-            lignes.Add(String.Join(vbTab, If(h = heureFausse, 0, h), h \ 24, 500, 100, 10, 70, 12))
+            lignes.Add(String.Join(vbTab, If(h = heureFausse, 0, h), h \ 24, 500, 100, tempExt, 70, 12))
         Next
         Return Ecrire(nom, lignes.ToArray())
     End Function
@@ -44,6 +44,8 @@ Public Class TestsUtilitaires
         Assert.AreEqual("ErreurLatitude", message)
         LireMeteo(MeteoTabulee("meteo-heure.txt", "45", 8761, 300))
         Assert.AreEqual("ErreurSurColonneHeure", message)
+        LireMeteo(MeteoTabulee("meteo-chaude.txt", "45", 8761, tempExt:=40))
+        Assert.AreEqual("ErreurSurColonneTempExt", message)
         LireMeteo(Chemin("absent.txt"))
         Assert.AreEqual("ErreurFichier", message)
     End Sub
