@@ -429,7 +429,6 @@ Public Module Utilitaires
             Dim ligneLue, ligneInit As String
             Dim i, j, NbreChar, numligne As Integer
             Dim Chara As Char
-            Dim Temperature As Single
             Dim valeurHeure, valeurJour, valeurIrradGlob, valeurIrradDif, valeurTempExt, valeurHumidite, valeurTempEauFroide As Single
             ' Open the file to read from.
             Dim sr As New System.IO.StreamReader(FileName, System.Text.Encoding.Default)
