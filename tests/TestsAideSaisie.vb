@@ -49,4 +49,20 @@ Public Class TestsAideSaisie
         Assert.AreEqual("VariantePiscine=3", lignes(5))
         Assert.AreEqual("Piscine_PuissEchSpe=80", lignes(60))
     End Sub
+
+    ' Sous une culture à virgule décimale, un point saisi est lu comme la virgule.
+    <Test> Sub FermerEtEnregistrer_PointDecimalSousUneCultureAVirgule()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            Dim aide = OuvrirAide()
+            Ctl(Of TextBox)(aide, "TextBoxInclinaison").Text = "32.5"
+            Dim fichier = Chemin("aide-point.inst")
+            File.Delete(fichier)
+            Cliquer(aide, "FermeEnregistre", "SaveFileDialog_Enregistrer", fichier)
+            CollectionAssert.Contains(File.ReadAllLines(fichier), "Inclinaison=32,5")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
 End Class
