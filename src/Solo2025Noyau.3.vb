@@ -77,15 +77,9 @@ Partial Public Class Solo2025Noyau
         Dim I As Integer
         If SaveFileDialog_FichierInstallation.ShowDialog = DialogResult.OK Then
             FileNameInstallation = SaveFileDialog_FichierInstallation.FileName
-            I = 0
             Using sw As New StreamWriter(FileNameInstallation)
-                ' Writes exactly NbLigneFichierInstallation lines, the count from the last read.
-                ' The body runs once even when that count is 0, and the text box must hold at
-                ' least that many lines.
-                Do
-                    sw.WriteLine(TextBoxFichierInstallation.Lines(I))
-                    I = I + 1
-                Loop Until I = NbLigneFichierInstallation
+                ' Writes the text box as it stands, with the lines the user added or removed.
+                sw.Write(TextBoxFichierInstallation.Text)
             End Using
 
             TextBoxFichierInstallation.Clear()

@@ -56,6 +56,15 @@ Public Class TestsNoyau
         Assert.AreEqual("VariantePiscine=3", ecrites(5))
         Assert.AreEqual(3, Lire(f, "VariantePiscine"))
         Assert.AreEqual(Color.Gray, CType(Lire(f, "DataGridViewTextBoxColumn2"), DataGridViewColumn).DefaultCellStyle.BackColor)
+        ' Une ligne ajoutée est écrite elle aussi ; une boîte vidée donne un fichier vide.
+        Dim ajout = Chemin("b-ajout.inst"), vide = Chemin("b-vide.inst")
+        File.Delete(ajout) : File.Delete(vide)
+        boite.AppendText("!Fin" & vbCrLf)
+        Cliquer(f, "PriseEnCompteModification", "SaveFileDialog_FichierInstallation", ajout)
+        Assert.AreEqual("!Fin", File.ReadAllLines(ajout)(61))
+        boite.Clear()
+        Cliquer(f, "PriseEnCompteModification", "SaveFileDialog_FichierInstallation", vide)
+        Assert.AreEqual(0, New FileInfo(vide).Length)
     End Sub
 
     <Test> Sub LectureMeteo_AfficheLaPositionEtRemplitLesHeures()
