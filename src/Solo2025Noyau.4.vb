@@ -614,7 +614,8 @@ Partial Public Class Solo2025Noyau
     End Sub
 
     ''' <summary>
-    ''' KEch_ET stays 0 unless VarianteStockage = 1 and the chosen definition option is not 0.
+    ''' KEch_ET stays 0 unless VarianteStockage = 1. Definition option 0 gives 50 (immersed) or 100
+    ''' (external) W/K per m² of collector, option 1 the value entered.
     ''' </summary>
     Private Sub Calcul_KEch_ET()
         KEch_ET = 0
@@ -626,8 +627,8 @@ Partial Public Class Solo2025Noyau
                 'Combo12, Combo13, Combo 112
                 ' Si on choisit l'option CSTB
                 If DefET_EchImm = 0 Then
-                Else
                     KEch_ET = 50 * SCapt
+                Else
                     KEch_ET = ET_KEchImmSpe
                 End If
                 ' 2- Si le Backup a un echangeur externe : 
@@ -635,9 +636,9 @@ Partial Public Class Solo2025Noyau
             Else
                 ' Si on choisit l'option CSTB
                 If DefET_EchExt = 0 Then
-                Else
                     'Si le Backup a un échangeur de technologie inconnu
                     KEch_ET = 100 * SCapt
+                Else
                     KEch_ET = ET_KEchExtSpe
                 End If
             End If

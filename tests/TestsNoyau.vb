@@ -153,14 +153,18 @@ Public Class TestsNoyau
         Assert.AreEqual({esu(10), esu(110), esu(110), esu(210)}, {esu(12), esu(111), esu(112), esu(212)})
     End Sub
 
+    ' KEch_ET : 50 W/K (échangeur immergé) ou 100 W/K (externe) par m² de capteur pour la
+    ' définition 0, la valeur saisie pour la définition 1.
     <Test> Sub CalculPrincipal_EchangeurDuStockageET()
         Calculer(45, "VarianteStockage=1", "VarianteStockageET=0", "DefET_EchImm=0")
-        StringAssert.Contains("KEch_ET =0 W/K", Synthese())
-        Dim sansEchangeur = Enumerable.Range(0, 12).Select(Function(m) Cellule(m, 14)).ToArray()
+        StringAssert.Contains("KEch_ET =2500 W/K", Synthese())
+        Dim defaut = Enumerable.Range(0, 12).Select(Function(m) Cellule(m, 14)).ToArray()
         Calculer(45, "VarianteStockage=1", "VarianteStockageET=0", "DefET_EchImm=1", "ET_KEchImmSpe=150")
         StringAssert.Contains("KEch_ET =150 W/K", Synthese())
         StringAssert.Contains("VarianteCalcul =10" & vbCrLf, Synthese())
-        Assert.AreNotEqual(sansEchangeur, Enumerable.Range(0, 12).Select(Function(m) Cellule(m, 14)).ToArray())
+        Assert.AreNotEqual(defaut, Enumerable.Range(0, 12).Select(Function(m) Cellule(m, 14)).ToArray())
+        Calculer(45, "VarianteStockage=1", "VarianteStockageET=1", "DefET_EchExt=0")
+        StringAssert.Contains("KEch_ET =5000 W/K", Synthese())
         Calculer(45, "VarianteStockage=1", "VarianteStockageET=1", "DefET_EchExt=1", "ET_KEchExtSpe=80")
         StringAssert.Contains("KEch_ET =80 W/K", Synthese())
     End Sub
