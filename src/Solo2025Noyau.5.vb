@@ -418,6 +418,12 @@ Partial Public Class Solo2025Noyau
 		Tc = Tmoy - TEF(MoisEtudie)		'Tc = Difference de temperature du circuit pendant que la pompe tourne (à Chaud)
 		Ta = TextDiurne(MoisEtudie) - TEF(MoisEtudie)	'Ta = Difference de temperature du circuit pendant que la pompe est arretée (à Froid)
 
+		If Stock_Situation = 0 Then
+			Tenvext = Stock_Tenv - TEF(MoisEtudie)
+		Else
+			Tenvext = Text_(MoisEtudie) - TEF(MoisEtudie)
+		End If
+
 		terme_a = (BesoinsMES * Emaxi(MoisEtudie)) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * Scapteur * Etap(MoisEtudie) * K(MoisEtudie) * Tc)
 		terme_b = (Ta + (Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie)))) / Tc
 		terme_c = 16.536 * Stock_DS / VECS(MoisEtudie)

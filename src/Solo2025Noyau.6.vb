@@ -103,6 +103,7 @@ Partial Public Class Solo2025Noyau
             Hydraulique = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * TS ^ 2
             FECS(MoisEtudie) = Math.Sqrt(1 / Hydraulique)
 
+            FctCorrectionBouclage = FECS(MoisEtudie)
             Poly_Hydraulique = Ptube + Ptube2 * FctCorrectionBouclage + PausePuits * FctCorrectionBouclage ^ 2
             Poly_Hydraulique = 1 + Alphaterme * (Bcapt(MoisEtudie) / Kcapt(MoisEtudie)) ^ Betaterme * Poly_Hydraulique
             ' The correction can push FECS above 1, so it must stay ahead of the clamps below.
@@ -249,6 +250,12 @@ Partial Public Class Solo2025Noyau
             ' No-loop passes start from unshifted TEF differences again.
             DeltaT = DeltaText_HyperesistanceQtouj - TEF(MoisEtudie)
             DeltaTDiurne = TextDiurne(MoisEtudie) - TEF(MoisEtudie)
+
+            If Stock_Situation = 0 Then
+                DeltaText_ = Stock_Tenv - TEF(MoisEtudie)
+            Else
+                DeltaText_ = Text_(MoisEtudie) - TEF(MoisEtudie)
+            End If
 
             NTU = Stotj * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
             BstockReduit = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT

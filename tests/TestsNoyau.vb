@@ -169,6 +169,17 @@ Public Class TestsNoyau
         StringAssert.Contains("KEch_ET =80 W/K", Synthese())
     End Sub
 
+    ' Décembre, échangeur immergé de 150 W/K : les passes sans échangeur de 013 et 113 repartent
+    ' des écarts à TEF sans son décalage ; 110 corrige FECS par un polynôme de sa propre fraction.
+    <Test> Sub CalculPrincipal_PassesAvecEtSansEchangeur()
+        For Each attendu In {(13, 0.37189!), (110, 0.77534!), (113, 0.41107!)}
+            Calculer(45, "VarianteStockage=1", "VarianteStockageET=0", "DefET_EchImm=1", "ET_KEchImmSpe=150", "VarianteBouclage=" & attendu.Item1 Mod 10,
+                     "Def_Bouclage=3", "VariantePiscine=" & attendu.Item1 \ 100)
+            StringAssert.Contains("VarianteCalcul =" & attendu.Item1 & vbCrLf, Synthese())
+            Assert.AreEqual(attendu.Item2, CType(Lire(f, "FECS"), Single())(12), 0.0001, "code " & attendu.Item1)
+        Next
+    End Sub
+
     ' Besoins annuels de bouclage selon Def_Bouclage : débit, longueur, ou 0.5, 1 et 1.5 fois l'ECS.
     <Test> Sub CalculPrincipal_DefinitionsDuBouclage()
         Dim attendus() = {1.16 * 500 * 5 * 0.024 * 365, 200 * 0.2 * 35 * 0.024 * 365, 0.5, 1.0, 1.5}
