@@ -519,13 +519,13 @@ Partial Public Class Solo2025Noyau
             ' Pipe diameter for the flow at 0.5 m/s: 10 m² gives 400 per hour, 1.11e-4 m³/s, a
             ' section of 2.22e-4 m² and D1 ≈ 0.0168 m.
             D1 = (VDOT / 1000 / 3600 / 0.5 * 4 / 3.1415) ^ 0.5
-            ' This overwrites the Primaire_Long field, so later runs with DefPrimaire = 1 see 100.
-            Primaire_Long = 100
+            ' The TRNSYS formula takes a 100 m loop, without touching the Primaire_Long field.
+            Dim Primaire_LongTRNSYS As Single = 100
             EpsSDOTDT2 = D1
             ' Conduction through insulation as thick as D1 at conductivity 0.04, plus an outer
             ' surface term.
             KDOT = 1 / (((Math.Log((D1 + (2 * EpsSDOTDT2)) / D1) / 0.04) / 2) + (0.1 / (D1 + (2 * EpsSDOTDT2)))) / D1
-            KtPrim = Math.PI * D1 * Primaire_Long * KDOT
+            KtPrim = Math.PI * D1 * Primaire_LongTRNSYS * KDOT
 
         End If
 
