@@ -601,8 +601,8 @@ Public Module Utilitaires
                         If ligneLue <> ligneInit Then
                             cpt2 = cpt2 + 1
                         End If
-                        'On efface les lignes vides en fin de fichier
-                        If ligneLue <> Nothing Then
+                        'La fin du fichier (Nothing) n'est pas écrite ; les lignes vides le sont
+                        If ligneLue IsNot Nothing Then
                             sw.WriteLine(ligneInit)
                             cpt = cpt + 1
                         End If
@@ -745,10 +745,11 @@ Public Module Utilitaires
 
     Public Sub CaptureImage(ByVal ctrl As System.Windows.Forms.Control, ByVal fileName As String)
         ' A control with zero width or height makes the Bitmap constructor throw.
-        Dim bmp As New Bitmap(ctrl.Width, ctrl.Height)
-        ctrl.DrawToBitmap(bmp, New Rectangle(0, 0, ctrl.Width, ctrl.Height))
+        Using bmp As New Bitmap(ctrl.Width, ctrl.Height)
+            ctrl.DrawToBitmap(bmp, New Rectangle(0, 0, ctrl.Width, ctrl.Height))
 
-        bmp.Save(fileName, System.Drawing.Imaging.ImageFormat.Wmf)
+            bmp.Save(fileName, System.Drawing.Imaging.ImageFormat.Png)
+        End Using
     End Sub
 
 #Region "Validation Saisie"
