@@ -9,28 +9,29 @@ Partial Public Class Solo2025Noyau
         Dim DeltaTDiurne As Single
         Dim DeltaText_ As Single
         Dim NTU As Single
-        Dim Cm20RsStock As Single
-        Dim BstockReduit As Single
+        Dim terme_a As Single
+        Dim terme_b As Single
+        Dim terme_c As Single
         Dim FctCorrectionBouclage As Single
-        Dim TS As Single
+        Dim beta As Single
         Dim Cm As Single
         Dim VEquivalent As Single
-        Dim Hydraulique As Single
+        Dim X1ECS As Single
         Dim Efficacite As Single
 
-        Dim Alphaterme As Single
-        Dim Betaterme As Single
+        Dim HPa As Single
+        Dim HPb As Single
 
-        Dim PausePuits As Single
-        Dim Ptube As Single
-        Dim Ptube2 As Single
+        Dim HPh As Single
+        Dim HPc As Single
+        Dim HPd As Single
         Dim Poly_Hydraulique As Single
 
-        Alphaterme = 0.36
-        Betaterme = 0.62
-        Ptube = 0.04
-        Ptube2 = 0.32
-        PausePuits = -0.39
+        HPa = 0.36
+        HPb = 0.62
+        HPc = 0.04
+        HPd = 0.32
+        HPh = -0.39
 
         For MoisEtudie = 1 To 12
             ' Hygiene volume is scaled to the hot-water temperature lift, so TECS must differ from
@@ -51,16 +52,16 @@ Partial Public Class Solo2025Noyau
 
             ' Single division does not throw. A zero in GCapt, SCapt, Etap, K or DeltaT gives
             ' Infinity or NaN, and NaN passes both clamps below unchanged.
-            NTU = Cm * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
-            BstockReduit = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
-            Cm20RsStock = (16.536 * Stock_DS) / VEquivalent
-            F2(MoisEtudie) = (1 / (1 + Cm20RsStock)) * ((BstockReduit / (1 + NTU)) + Cm20RsStock * DeltaText_ / DeltaT)
-            TS = VEquivalent / (BstockReduit * Stock_Volume) * (1 + BstockReduit * DeltaT / 80)
-            ' For finite non-zero F2 both added terms are positive, so Hydraulique exceeds 1 and
+            terme_a = Cm * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
+            terme_b = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
+            terme_c = (16.536 * Stock_DS) / VEquivalent
+            F2(MoisEtudie) = (1 / (1 + terme_c)) * ((terme_b / (1 + terme_a)) + terme_c * DeltaText_ / DeltaT)
+            beta = VEquivalent / (terme_b * Stock_Volume) * (1 + terme_b * DeltaT / 80)
+            ' For finite non-zero F2 both added terms are positive, so X1ECS exceeds 1 and
             ' the square root lies strictly between 0 and 1. When F2 is 0, Exp returns 1, the
             ' middle term is infinite and FECS becomes 0.
-            Hydraulique = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * TS ^ 2
-            FECS(MoisEtudie) = Math.Sqrt(1 / Hydraulique)
+            X1ECS = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * beta ^ 2
+            FECS(MoisEtudie) = Math.Sqrt(1 / X1ECS)
             If FECS(MoisEtudie) < 0 Then FECS(MoisEtudie) = 0
             If FECS(MoisEtudie) > 1 Then FECS(MoisEtudie) = 1
             ESU(MoisEtudie) = FECS(MoisEtudie) * Cm
@@ -69,43 +70,43 @@ Partial Public Class Solo2025Noyau
             Dim VECS2 As Single
             Dim Tecs2 As Single
             Dim Cm2 As Single
-            Dim TError As Single
-            Dim DoublingError As Single
+            Dim ESU_ET As Single
+            Dim MoyLogDeltaT As Single
 
             ' Second pass: the first-pass fraction estimates how far the exchanger lifts the cold
-            ' inlet above TEF. Since TError / Cm2 = Tecs2 - TEF, DoublingError = Efficacite * FECS
+            ' inlet above TEF. Since ESU_ET / Cm2 = Tecs2 - TEF, MoyLogDeltaT = Efficacite * FECS
             ' * DeltaT. Example: FECS 0.5, TECS 50, TEF 10, KEch_ET equal to Cm2 gives NTU 1,
-            ' Efficacite 0.5 and DoublingError 10.
+            ' Efficacite 0.5 and MoyLogDeltaT 10.
             VECS2 = 1.75 * VEquivalent
             Tecs2 = TEF(MoisEtudie) + FECS(MoisEtudie) * (TECS(MoisEtudie) - TEF(MoisEtudie))
             Cm2 = VECS2 * CpECS
-            TError = Cm2 * (Tecs2 - TEF(MoisEtudie))
+            ESU_ET = Cm2 * (Tecs2 - TEF(MoisEtudie))
             NTU = KEch_ET / Cm2
             Efficacite = NTU / (1 + NTU)
-            DoublingError = Efficacite * TError / Cm2
+            MoyLogDeltaT = Efficacite * ESU_ET / Cm2
 
             DeltaT = TECS(MoisEtudie) - TEF(MoisEtudie)
-            ' Only the diurnal and surrounding differences are shifted by DoublingError. DeltaT
+            ' Only the diurnal and surrounding differences are shifted by MoyLogDeltaT. DeltaT
             ' keeps TEF as its base.
-            DeltaTDiurne = TextDiurne(MoisEtudie) - (TEF(MoisEtudie) + DoublingError)
+            DeltaTDiurne = TextDiurne(MoisEtudie) - (TEF(MoisEtudie) + MoyLogDeltaT)
 
             If Stock_Situation = 0 Then
-                DeltaText_ = Stock_Tenv - (TEF(MoisEtudie) + DoublingError)
+                DeltaText_ = Stock_Tenv - (TEF(MoisEtudie) + MoyLogDeltaT)
             Else
-                DeltaText_ = Text_(MoisEtudie) - (TEF(MoisEtudie) + DoublingError)
+                DeltaText_ = Text_(MoisEtudie) - (TEF(MoisEtudie) + MoyLogDeltaT)
             End If
 
-            NTU = Cm * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
-            BstockReduit = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
-            Cm20RsStock = (16.536 * Stock_DS_ET) / VEquivalent
-            F2(MoisEtudie) = (1 / (1 + Cm20RsStock)) * ((BstockReduit / (1 + NTU)) + Cm20RsStock * DeltaText_ / DeltaT)
-            TS = VEquivalent / (BstockReduit * Stock_Volume) * (1 + BstockReduit * DeltaT / 80)
-            Hydraulique = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * TS ^ 2
-            FECS(MoisEtudie) = Math.Sqrt(1 / Hydraulique)
+            terme_a = Cm * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
+            terme_b = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
+            terme_c = (16.536 * Stock_DS_ET) / VEquivalent
+            F2(MoisEtudie) = (1 / (1 + terme_c)) * ((terme_b / (1 + terme_a)) + terme_c * DeltaText_ / DeltaT)
+            beta = VEquivalent / (terme_b * Stock_Volume) * (1 + terme_b * DeltaT / 80)
+            X1ECS = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * beta ^ 2
+            FECS(MoisEtudie) = Math.Sqrt(1 / X1ECS)
 
             FctCorrectionBouclage = FECS(MoisEtudie)
-            Poly_Hydraulique = Ptube + Ptube2 * FctCorrectionBouclage + PausePuits * FctCorrectionBouclage ^ 2
-            Poly_Hydraulique = 1 + Alphaterme * (Bcapt(MoisEtudie) / Kcapt(MoisEtudie)) ^ Betaterme * Poly_Hydraulique
+            Poly_Hydraulique = HPc + HPd * FctCorrectionBouclage + HPh * FctCorrectionBouclage ^ 2
+            Poly_Hydraulique = 1 + HPa * (Bcapt(MoisEtudie) / Kcapt(MoisEtudie)) ^ HPb * Poly_Hydraulique
             ' The correction can push FECS above 1, so it must stay ahead of the clamps below.
             FECS(MoisEtudie) = FECS(MoisEtudie) * Poly_Hydraulique
 
@@ -134,10 +135,11 @@ Partial Public Class Solo2025Noyau
         Dim DeltaTDiurne As Single
         Dim DeltaText_ As Single
         Dim NTU As Single
-        Dim Cm20RsStock As Single
-        Dim BstockReduit As Single
-        Dim TS As Single
-        Dim Hydraulique As Single
+        Dim terme_a As Single
+        Dim terme_b As Single
+        Dim terme_c As Single
+        Dim beta As Single
+        Dim X1ECS As Single
         Dim Efficacite As Single
         Dim FECS_AvecBouclage As Single
         Dim FECS_SansBouclage As Single
@@ -148,16 +150,16 @@ Partial Public Class Solo2025Noyau
         Dim ParamD As Single
         Dim ParamE As Single
         Dim ParamF As Single
-        Dim Ptube_A As Single
-        Dim Ptube_B As Single
-        Dim Ptube_C As Single
+        Dim ParamG As Single
+        Dim ParamH As Single
+        Dim ParamI As Single
         Dim Poly_Hydraulique As Single
 
-        Dim Alphaterme As Single
-        Dim Betaterme As Single
-        Dim PausePuits As Single
-        Dim Ptube2 As Single
-        Dim Ptube As Single
+        Dim HPa As Single
+        Dim HPb As Single
+        Dim HPh As Single
+        Dim HPd As Single
+        Dim HPc As Single
 
         ParamA = -2.24
         ParamB = -0.09
@@ -165,33 +167,33 @@ Partial Public Class Solo2025Noyau
         ParamD = 3.13
         ParamE = 2
         ParamF = 0.09
-        Ptube_A = 1.41
-        Ptube_B = 0.09
-        Ptube_C = 1.07
+        ParamG = 1.41
+        ParamH = 0.09
+        ParamI = 1.07
 
-        Alphaterme = 0.36
-        Betaterme = 0.62
-        Ptube = 0.04
-        Ptube2 = 0.32
-        PausePuits = -0.39
+        HPa = 0.36
+        HPb = 0.62
+        HPc = 0.04
+        HPd = 0.32
+        HPh = -0.39
 
         For MoisEtudie = 1 To 12
             Dim CoefA As Single
             Dim CoefB As Single
             Dim CoefC As Single
-            Dim DeltaText_HyperesistanceQtouj As Single
-            Dim Stotj As Single
-            Dim Sdayelliptiquej As Single
-            Dim SecsHyperesistancem As Single
+            Dim Tw As Single
+            Dim BESOIN_V_ECS As Single
+            Dim VECS_BESOIN As Single
+            Dim VECS_SansBouclage As Single
 
-            Stotj = BesoinsECS(MoisEtudie) + BesoinsBouclage(MoisEtudie) + BesoinsRenPiscine(MoisEtudie)
-            ' Volume scaled to carry the whole load. Example: VECS 200, BesoinsECS 1000, Stotj
-            ' 1300 gives 260. BesoinsECS must not be 0.
-            Sdayelliptiquej = VECS(MoisEtudie) / BesoinsECS(MoisEtudie) * Stotj
-            SecsHyperesistancem = VECS(MoisEtudie) / BesoinsECS(MoisEtudie) * (BesoinsECS(MoisEtudie) + BesoinsRenPiscine(MoisEtudie))
-            ' A temperature: TEF plus the rise needed to deliver Stotj with the no-loop volume. It
-            ' replaces TECS as the hot side in the no-loop passes.
-            DeltaText_HyperesistanceQtouj = TEF(MoisEtudie) + Stotj / (CpECS * SecsHyperesistancem * Tab_LongMois(MoisEtudie)) * 1000
+            BESOIN_V_ECS = BesoinsECS(MoisEtudie) + BesoinsBouclage(MoisEtudie) + BesoinsRenPiscine(MoisEtudie)
+            ' Volume scaled to carry the whole load. Example: VECS 200, BesoinsECS 1000,
+            ' BESOIN_V_ECS 1300 gives 260. BesoinsECS must not be 0.
+            VECS_BESOIN = VECS(MoisEtudie) / BesoinsECS(MoisEtudie) * BESOIN_V_ECS
+            VECS_SansBouclage = VECS(MoisEtudie) / BesoinsECS(MoisEtudie) * (BesoinsECS(MoisEtudie) + BesoinsRenPiscine(MoisEtudie))
+            ' A temperature: TEF plus the rise needed to deliver BESOIN_V_ECS with the no-loop
+            ' volume. It replaces TECS as the hot side in the no-loop passes.
+            Tw = TEF(MoisEtudie) + BESOIN_V_ECS / (CpECS * VECS_SansBouclage * Tab_LongMois(MoisEtudie)) * 1000
 
             DeltaT = TECS(MoisEtudie) - TEF(MoisEtudie)
             DeltaTDiurne = TextDiurne(MoisEtudie) - TEF(MoisEtudie)
@@ -202,53 +204,53 @@ Partial Public Class Solo2025Noyau
                 DeltaText_ = Text_(MoisEtudie) - TEF(MoisEtudie)
             End If
 
-            NTU = Stotj * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
-            BstockReduit = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
-            Cm20RsStock = (16.536 * Stock_DS) / (Sdayelliptiquej)
-            F2(MoisEtudie) = (1 / (1 + Cm20RsStock)) * ((BstockReduit / (1 + NTU)) + Cm20RsStock * DeltaText_ / DeltaT)
-            TS = (Sdayelliptiquej) / (BstockReduit * Stock_Volume) * (1 + BstockReduit * DeltaT / 80)
-            Hydraulique = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * TS ^ 2
-            FECS_AvecBouclage = Math.Sqrt(1 / Hydraulique)
+            terme_a = BESOIN_V_ECS * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
+            terme_b = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
+            terme_c = (16.536 * Stock_DS) / (VECS_BESOIN)
+            F2(MoisEtudie) = (1 / (1 + terme_c)) * ((terme_b / (1 + terme_a)) + terme_c * DeltaText_ / DeltaT)
+            beta = (VECS_BESOIN) / (terme_b * Stock_Volume) * (1 + terme_b * DeltaT / 80)
+            X1ECS = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * beta ^ 2
+            FECS_AvecBouclage = Math.Sqrt(1 / X1ECS)
             If FECS_AvecBouclage < 0 Then FECS_AvecBouclage = 0
             If FECS_AvecBouclage > 1 Then FECS_AvecBouclage = 1
-            ESU(MoisEtudie) = FECS_AvecBouclage * Stotj
+            ESU(MoisEtudie) = FECS_AvecBouclage * BESOIN_V_ECS
 
             Dim VECS2 As Single
             Dim Tecs2 As Single
             Dim Cm2 As Single
-            Dim TError As Single
-            Dim DoublingError As Single
+            Dim ESU_ET As Single
+            Dim MoyLogDeltaT As Single
 
             ' Based on VECS, not on a loop-scaled volume.
             VECS2 = 1.75 * VECS(MoisEtudie)
             Tecs2 = TEF(MoisEtudie) + FECS_AvecBouclage * (TECS(MoisEtudie) - TEF(MoisEtudie))
             Cm2 = VECS2 * CpECS
-            TError = Cm2 * (Tecs2 - TEF(MoisEtudie))
+            ESU_ET = Cm2 * (Tecs2 - TEF(MoisEtudie))
             NTU = KEch_ET / Cm2
             Efficacite = NTU / (1 + NTU)
-            DoublingError = Efficacite * TError / Cm2
+            MoyLogDeltaT = Efficacite * ESU_ET / Cm2
 
             DeltaT = TECS(MoisEtudie) - TEF(MoisEtudie)
-            DeltaTDiurne = TextDiurne(MoisEtudie) - (TEF(MoisEtudie) + DoublingError)
+            DeltaTDiurne = TextDiurne(MoisEtudie) - (TEF(MoisEtudie) + MoyLogDeltaT)
 
             If Stock_Situation = 0 Then
-                DeltaText_ = Stock_Tenv - (TEF(MoisEtudie) + DoublingError)
+                DeltaText_ = Stock_Tenv - (TEF(MoisEtudie) + MoyLogDeltaT)
             Else
-                DeltaText_ = Text_(MoisEtudie) - (TEF(MoisEtudie) + DoublingError)
+                DeltaText_ = Text_(MoisEtudie) - (TEF(MoisEtudie) + MoyLogDeltaT)
             End If
 
-            NTU = Stotj * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
-            BstockReduit = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
-            Cm20RsStock = (16.536 * Stock_DS_ET) / (Sdayelliptiquej)
-            F2(MoisEtudie) = (1 / (1 + Cm20RsStock)) * ((BstockReduit / (1 + NTU)) + Cm20RsStock * DeltaText_ / DeltaT)
-            TS = (Sdayelliptiquej) / (BstockReduit * Stock_Volume) * (1 + BstockReduit * DeltaT / 80)
-            Hydraulique = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * TS ^ 2
-            FECS_AvecBouclage = Math.Sqrt(1 / Hydraulique)
+            terme_a = BESOIN_V_ECS * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
+            terme_b = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
+            terme_c = (16.536 * Stock_DS_ET) / (VECS_BESOIN)
+            F2(MoisEtudie) = (1 / (1 + terme_c)) * ((terme_b / (1 + terme_a)) + terme_c * DeltaText_ / DeltaT)
+            beta = (VECS_BESOIN) / (terme_b * Stock_Volume) * (1 + terme_b * DeltaT / 80)
+            X1ECS = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * beta ^ 2
+            FECS_AvecBouclage = Math.Sqrt(1 / X1ECS)
             If FECS_AvecBouclage < 0 Then FECS_AvecBouclage = 0
             If FECS_AvecBouclage > 1 Then FECS_AvecBouclage = 1
 
             ' No-loop passes start from unshifted TEF differences again.
-            DeltaT = DeltaText_HyperesistanceQtouj - TEF(MoisEtudie)
+            DeltaT = Tw - TEF(MoisEtudie)
             DeltaTDiurne = TextDiurne(MoisEtudie) - TEF(MoisEtudie)
 
             If Stock_Situation = 0 Then
@@ -257,40 +259,40 @@ Partial Public Class Solo2025Noyau
                 DeltaText_ = Text_(MoisEtudie) - TEF(MoisEtudie)
             End If
 
-            NTU = Stotj * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
-            BstockReduit = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
-            Cm20RsStock = (16.536 * Stock_DS) / (SecsHyperesistancem)
-            F2(MoisEtudie) = (1 / (1 + Cm20RsStock)) * ((BstockReduit / (1 + NTU)) + Cm20RsStock * DeltaText_ / DeltaT)
-            TS = (SecsHyperesistancem) / (BstockReduit * Stock_Volume) * (1 + BstockReduit * DeltaT / 80)
-            Hydraulique = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * TS ^ 2
-            FECS_SansBouclage = Math.Sqrt(1 / Hydraulique)
+            terme_a = BESOIN_V_ECS * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
+            terme_b = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
+            terme_c = (16.536 * Stock_DS) / (VECS_SansBouclage)
+            F2(MoisEtudie) = (1 / (1 + terme_c)) * ((terme_b / (1 + terme_a)) + terme_c * DeltaText_ / DeltaT)
+            beta = (VECS_SansBouclage) / (terme_b * Stock_Volume) * (1 + terme_b * DeltaT / 80)
+            X1ECS = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * beta ^ 2
+            FECS_SansBouclage = Math.Sqrt(1 / X1ECS)
             If FECS_SansBouclage < 0 Then FECS_SansBouclage = 0
             If FECS_SansBouclage > 1 Then FECS_SansBouclage = 1
 
-            VECS2 = 1.75 * SecsHyperesistancem
-            Tecs2 = TEF(MoisEtudie) + FECS_SansBouclage * (DeltaText_HyperesistanceQtouj - TEF(MoisEtudie))
+            VECS2 = 1.75 * VECS_SansBouclage
+            Tecs2 = TEF(MoisEtudie) + FECS_SansBouclage * (Tw - TEF(MoisEtudie))
             Cm2 = VECS2 * CpECS
-            TError = Cm2 * (Tecs2 - TEF(MoisEtudie))
+            ESU_ET = Cm2 * (Tecs2 - TEF(MoisEtudie))
             NTU = KEch_ET / Cm2
             Efficacite = NTU / (1 + NTU)
-            DoublingError = Efficacite * TError / Cm2
+            MoyLogDeltaT = Efficacite * ESU_ET / Cm2
 
-            DeltaT = DeltaText_HyperesistanceQtouj - TEF(MoisEtudie)
-            DeltaTDiurne = TextDiurne(MoisEtudie) - (TEF(MoisEtudie) + DoublingError)
+            DeltaT = Tw - TEF(MoisEtudie)
+            DeltaTDiurne = TextDiurne(MoisEtudie) - (TEF(MoisEtudie) + MoyLogDeltaT)
 
             If Stock_Situation = 0 Then
-                DeltaText_ = Stock_Tenv - (TEF(MoisEtudie) + DoublingError)
+                DeltaText_ = Stock_Tenv - (TEF(MoisEtudie) + MoyLogDeltaT)
             Else
-                DeltaText_ = Text_(MoisEtudie) - (TEF(MoisEtudie) + DoublingError)
+                DeltaText_ = Text_(MoisEtudie) - (TEF(MoisEtudie) + MoyLogDeltaT)
             End If
 
-            NTU = Stotj * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
-            BstockReduit = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
-            Cm20RsStock = (16.536 * Stock_DS_ET) / (SecsHyperesistancem)
-            F2(MoisEtudie) = (1 / (1 + Cm20RsStock)) * ((BstockReduit / (1 + NTU)) + Cm20RsStock * DeltaText_ / DeltaT)
-            TS = (SecsHyperesistancem) / (BstockReduit * Stock_Volume) * (1 + BstockReduit * DeltaT / 80)
-            Hydraulique = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * TS ^ 2
-            FECS_SansBouclage = Math.Sqrt(1 / Hydraulique)
+            terme_a = BESOIN_V_ECS * Emaxi(MoisEtudie) / (GCapt(MoisEtudie) * CorrIncidence(MoisEtudie) * SCapt * Etap(MoisEtudie) * K(MoisEtudie) * DeltaT)
+            terme_b = (DeltaTDiurne + Emaxi(MoisEtudie) / (K(MoisEtudie) / Bcapt(MoisEtudie))) / DeltaT
+            terme_c = (16.536 * Stock_DS_ET) / (VECS_SansBouclage)
+            F2(MoisEtudie) = (1 / (1 + terme_c)) * ((terme_b / (1 + terme_a)) + terme_c * DeltaText_ / DeltaT)
+            beta = (VECS_SansBouclage) / (terme_b * Stock_Volume) * (1 + terme_b * DeltaT / 80)
+            X1ECS = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * beta ^ 2
+            FECS_SansBouclage = Math.Sqrt(1 / X1ECS)
             If FECS_SansBouclage < 0 Then FECS_SansBouclage = 0
             If FECS_SansBouclage > 1 Then FECS_SansBouclage = 1
 
@@ -298,10 +300,10 @@ Partial Public Class Solo2025Noyau
             ' ParamC), not (Bcapt / Kcapt) ^ ParamC. The same holds for CoefB and CoefC.
             CoefA = ParamA + ParamB * Bcapt(MoisEtudie) / Kcapt(MoisEtudie) ^ ParamC
             CoefB = ParamD + ParamE * Bcapt(MoisEtudie) / Kcapt(MoisEtudie) ^ ParamF
-            CoefC = Ptube_A + Ptube_B * Bcapt(MoisEtudie) / Kcapt(MoisEtudie) ^ Ptube_C
+            CoefC = ParamG + ParamH * Bcapt(MoisEtudie) / Kcapt(MoisEtudie) ^ ParamI
             ' Weight is the loop share of total need. It is clamped to 0..1 so the blend below
             ' stays between the two fractions.
-            Poly_Hydraulique = CoefA + CoefB * (BesoinsBouclage(MoisEtudie) / Stotj) ^ CoefC
+            Poly_Hydraulique = CoefA + CoefB * (BesoinsBouclage(MoisEtudie) / BESOIN_V_ECS) ^ CoefC
             If Poly_Hydraulique < 0 Then Poly_Hydraulique = 0
             If Poly_Hydraulique > 1 Then Poly_Hydraulique = 1
 
@@ -309,13 +311,13 @@ Partial Public Class Solo2025Noyau
 
             ' Correction polynomial in the blended fraction. Example: FECS 0.5 gives 0.04 + 0.16 -
             ' 0.0975 = 0.1025 before the Bcapt/Kcapt scaling.
-            Poly_Hydraulique = Ptube + Ptube2 * FECS(MoisEtudie) + PausePuits * FECS(MoisEtudie) ^ 2
-            Poly_Hydraulique = 1 + Alphaterme * (Bcapt(MoisEtudie) / Kcapt(MoisEtudie)) ^ Betaterme * Poly_Hydraulique
+            Poly_Hydraulique = HPc + HPd * FECS(MoisEtudie) + HPh * FECS(MoisEtudie) ^ 2
+            Poly_Hydraulique = 1 + HPa * (Bcapt(MoisEtudie) / Kcapt(MoisEtudie)) ^ HPb * Poly_Hydraulique
             FECS(MoisEtudie) = FECS(MoisEtudie) * Poly_Hydraulique
             If FECS(MoisEtudie) < 0 Then FECS(MoisEtudie) = 0
             If FECS(MoisEtudie) > 1 Then FECS(MoisEtudie) = 1
 
-            ESU(MoisEtudie) = FECS(MoisEtudie) * Stotj
+            ESU(MoisEtudie) = FECS(MoisEtudie) * BESOIN_V_ECS
 
             FSAV(MoisEtudie) = ESU(MoisEtudie) / (BesoinsECS(MoisEtudie) + BesoinsBouclage(MoisEtudie) + BesoinsRenPiscine(MoisEtudie))
 
