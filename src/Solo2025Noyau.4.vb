@@ -80,8 +80,6 @@ Partial Public Class Solo2025Noyau
 
         Dim Phi As Double
         Dim Rb_beam As Double
-        'On recupère le facteur global brut calculé à partir des données ERI
-        Dim KNDI_Eff As Double
         ' Phi is the beam part, global minus diffuse. Its ratio to G0dH, capped at 1, sets how
         ' much diffuse light is taken from the sun's direction rather than from the whole sky.
         Phi = G(Heure) - Gd(Heure)
@@ -110,7 +108,6 @@ Partial Public Class Solo2025Noyau
         AI_Loc_Long_deg = AI_Loc_Long / Math.PI * 180
         AI_Loc_Larg_deg = AI_Loc_Larg / Math.PI * 180
         '--- Calcul du facteur d'ombrage latéral
-        Dim KL As Double
         Dim KT As Double
         Dim Lim As Double
         Dim Height As Double 'facteur d'ombrage horizontal
@@ -512,7 +509,7 @@ Partial Public Class Solo2025Noyau
             Dim Debit_Spe As Single = 40
             Dim VDOT As Single 'débit global
             Dim D1 As Single 'Diamètre MA
-            Dim EpsSDOTDT2 As Single  'Etat de surface
+            Dim Ep_Isol As Single  'Epaisseur d'isolant
             Dim KDOT As Single  'Facteur de perte de charge
 
             VDOT = Debit_Spe * SCapt
@@ -521,10 +518,10 @@ Partial Public Class Solo2025Noyau
             D1 = (VDOT / 1000 / 3600 / 0.5 * 4 / 3.1415) ^ 0.5
             ' The TRNSYS formula takes a 100 m loop, without touching the Primaire_Long field.
             Dim Primaire_LongTRNSYS As Single = 100
-            EpsSDOTDT2 = D1
+            Ep_Isol = D1
             ' Conduction through insulation as thick as D1 at conductivity 0.04, plus an outer
             ' surface term.
-            KDOT = 1 / (((Math.Log((D1 + (2 * EpsSDOTDT2)) / D1) / 0.04) / 2) + (0.1 / (D1 + (2 * EpsSDOTDT2)))) / D1
+            KDOT = 1 / (((Math.Log((D1 + (2 * Ep_Isol)) / D1) / 0.04) / 2) + (0.1 / (D1 + (2 * Ep_Isol)))) / D1
             KtPrim = Math.PI * D1 * Primaire_LongTRNSYS * KDOT
 
         End If
@@ -701,7 +698,7 @@ Partial Public Class Solo2025Noyau
         Dim Taux_absorbtion As Single
         Dim Temp As Single
         Dim Humidite_Air, vitesse_vent As Single
-        Dim resistance_conv_couv, resistance_flux_IR_couv, resistance_totale_couv As Single
+        Dim resistance_flux_IR_couv, resistance_totale_couv As Single
 
 
         If Piscine_Situation = 0 Then 'cas découvert
@@ -723,7 +720,6 @@ Partial Public Class Solo2025Noyau
 
 
         Dim pvs As Single
-        Dim pv As Single
         Dim patm As Single = 101.3
 
         'Calcul par la méthode ASHRAE
@@ -817,7 +813,7 @@ Partial Public Class Solo2025Noyau
 
     Private Sub Calcul_BesoinsBouclage()
         Dim mois As Integer
-        Dim TAndB As Single = 55 'Temperature Ballon (fournit)
+        Dim TBallon As Single = 55 'Temperature Ballon (fournit)
 
 
         Dim TeauF As Single = 20 'Temperature Retour 
@@ -840,7 +836,7 @@ Partial Public Class Solo2025Noyau
                 End If
                 If Def_Bouclage = 1 Then
                     ' The loss is taken at a fixed 55 °C tank and 20 °C return.
-                    BesoinsBouclage(mois) = Bouclage_Long * Bouclage_KL * (TAndB - TeauF) * 0.024 * Tab_LongMois(mois)
+                    BesoinsBouclage(mois) = Bouclage_Long * Bouclage_KL * (TBallon - TeauF) * 0.024 * Tab_LongMois(mois)
                 End If
                 If Def_Bouclage = 2 Then
                     ' Options 2, 3 and 4 take 50 %, 100 % and 150 % of the annual hot-water need,
@@ -909,7 +905,6 @@ Partial Public Class Solo2025Noyau
         Dim TCAP_BiDiurne
         Dim TCAP_Diurne
         Dim FG
-        Dim Phi As Single
         Dim F1 As Single
 
 
