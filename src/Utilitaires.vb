@@ -66,7 +66,7 @@ Public Module Utilitaires
 
             Finally
                 If sr IsNot Nothing Then
-                    CType(sr, System.IDisposable).Dispose()
+                    sr.Dispose()
                 End If
             End Try
 
@@ -110,7 +110,7 @@ Public Module Utilitaires
 
             Finally
                 If sr IsNot Nothing Then
-                    CType(sr, System.IDisposable).Dispose()
+                    sr.Dispose()
                 End If
             End Try
 
@@ -185,7 +185,7 @@ Public Module Utilitaires
 
             Finally
                 If sr IsNot Nothing Then
-                    CType(sr, System.IDisposable).Dispose()
+                    sr.Dispose()
                 End If
             End Try
 
@@ -297,7 +297,7 @@ Public Module Utilitaires
 
             Finally
                 If sr IsNot Nothing Then
-                    CType(sr, System.IDisposable).Dispose()
+                    sr.Dispose()
                 End If
             End Try
 
@@ -407,7 +407,7 @@ Public Module Utilitaires
 
             Finally
                 If sr IsNot Nothing Then
-                    CType(sr, System.IDisposable).Dispose()
+                    sr.Dispose()
                 End If
             End Try
 
@@ -547,7 +547,7 @@ Public Module Utilitaires
                 If NbreLigne > 0 Then TempExtMoy = TempExtMoy / NbreLigne
             Finally
                 If sr IsNot Nothing Then
-                    CType(sr, System.IDisposable).Dispose()
+                    sr.Dispose()
                 End If
             End Try
 
@@ -613,13 +613,13 @@ Public Module Utilitaires
 
                 Finally
                     If sw IsNot Nothing Then
-                        CType(sw, System.IDisposable).Dispose()
+                        sw.Dispose()
                     End If
                 End Try
 
             Finally
                 If sr IsNot Nothing Then
-                    CType(sr, System.IDisposable).Dispose()
+                    sr.Dispose()
                 End If
             End Try
 
