@@ -109,10 +109,10 @@ Partial Public Class Solo2025Noyau
         AI_Loc_Larg_deg = AI_Loc_Larg / Math.PI * 180
         '--- Calcul du facteur d'ombrage latéral
         Dim KT As Double
-        Dim Lim As Double
-        Dim Height As Double 'facteur d'ombrage horizontal
-        ' Def_Capteur = 0 interpolates tables: KT_10..KT_90 against AI_Loc_Larg_deg into Lim, and
-        ' KL_10..KL_90 against AI_Loc_Long_deg into Height.
+        Dim Facteur_Omb_Lat As Double
+        Dim Facteur_Omb_Hor As Double 'facteur d'ombrage horizontal
+        ' Def_Capteur = 0 interpolates tables: KT_10..KT_90 against AI_Loc_Larg_deg into
+        ' Facteur_Omb_Lat, and KL_10..KL_90 against AI_Loc_Long_deg into Facteur_Omb_Hor.
         If (Def_Capteur = 0) Then
             Dim AngleIntermH As Double
             Dim AngleIntermBas As Double
@@ -175,7 +175,7 @@ Partial Public Class Solo2025Noyau
             End Select
             ' Linear interpolation between band ends, with 1 at 0°. For example, 25° with KT_20 =
             ' 0.95 and KT_30 = 0.90 gives 0.5 × (0.90 - 0.95) + 0.95 = 0.925.
-            Lim = ((AngleIntermBas - AI_Loc_Larg_deg) / (AngleIntermBas - AngleIntermH)) * (KLIntermH - KLIntermBas) + KLIntermBas
+            Facteur_Omb_Lat = ((AngleIntermBas - AI_Loc_Larg_deg) / (AngleIntermBas - AngleIntermH)) * (KLIntermH - KLIntermBas) + KLIntermBas
             '--- Calcul du facteur d'ombrage horizontal
             Select Case AI_Loc_Long_deg
                 Case 0 To 10
@@ -229,11 +229,11 @@ Partial Public Class Solo2025Noyau
                     KLIntermBas = 0
                     KLIntermH = 0
             End Select
-            Height = ((AngleIntermBas - AI_Loc_Long_deg) / (AngleIntermBas - AngleIntermH)) * (KLIntermH - KLIntermBas) + KLIntermBas
+            Facteur_Omb_Hor = ((AngleIntermBas - AI_Loc_Long_deg) / (AngleIntermBas - AngleIntermH)) * (KLIntermH - KLIntermBas) + KLIntermBas
         Else
             'pas de correction longitudinale
-            Lim = 1 - ((Math.Tan(AI_Loc_Larg / 2)) ^ 3)
-            Height = 1 - ((Math.Tan(AI_Loc_Long / 2)) ^ 3)
+            Facteur_Omb_Lat = 1 - ((Math.Tan(AI_Loc_Larg / 2)) ^ 3)
+            Facteur_Omb_Hor = 1 - ((Math.Tan(AI_Loc_Long / 2)) ^ 3)
 
             '----- Calcul du fact. d'omb globave lié au capteur
 
@@ -249,7 +249,7 @@ Partial Public Class Solo2025Noyau
             Kd = 1 - ((Math.Tan(Thetab / 2)) ^ 3)
         End If
         'Calcul du facteur global brut du capteur sur la course du soleil
-        KT = Lim * Height
+        KT = Facteur_Omb_Lat * Facteur_Omb_Hor
 
         ' This uses the same split as GCaptH, with the beam terms scaled by KT and the sky and
         ' ground terms by Kd. Unlike GCaptH it is not clamped at zero.
