@@ -93,10 +93,6 @@ Partial Public Class AideSaisieInstallation
     ''' </summary>
     Private Piscine_PuissEchSpe As Integer = 100
 
-    ''' <summary>
-    ''' Field initializers run before InitializeComponent, so every default below is already set
-    ''' when the controls are built.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -106,10 +102,7 @@ Partial Public Class AideSaisieInstallation
     'Ne la modifiez pas à l'aide de l'éditeur de code.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' Try/Finally makes the base Dispose run even if disposing the designer components throws.
         Try
-            ' components stays Nothing when the designer added no components, so it is checked
-            ' first.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

@@ -115,8 +115,6 @@ Partial Public Class AideSaisieInstallation
         ' new values and leaves the window open.
         If SaveFileDialog_Enregistrer.ShowDialog() = DialogResult.OK Then
             FileNameInstallation = SaveFileDialog_Enregistrer.FileName
-            ' This StreamWriter constructor replaces an existing file of the same name rather than
-            ' appending to it.
             Using writer As New StreamWriter(FileNameInstallation)
                 ' The key order and the lines starting with "!" are fixed. Every key is written
                 ' whatever variant is chosen, so disabled sections still save their current

@@ -25,9 +25,5 @@ Partial Public Class AideSaisieInstallation
     Friend WithEvents TextBoxPiscine_PuissEchSpe As TextBox
     Friend WithEvents Label29 As Label
 
-    ''' <summary>
-    ''' A String field starts as Nothing rather than an empty string, so calling a String method on
-    ''' it before a file is assigned throws NullReferenceException.
-    ''' </summary>
     Dim FileNameInstallation As String 'Nom du fichier Installation en cours d'utilisation
 End Class

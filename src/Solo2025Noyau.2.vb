@@ -4,9 +4,6 @@ Partial Public Class Solo2025Noyau
     'déclaration des variables globales
 	
     Dim TableauMeteo(8760, 43) As String
-    ''' <summary>
-    ''' VB bounds are inclusive: 121 rows by 4 columns, indices 0 to 120 and 0 to 3.
-    ''' </summary>
     Dim TableauInstallation(120, 3) As String
 	Dim TableauCapteur(34) As String
     ''' <summary>
@@ -149,9 +146,6 @@ Partial Public Class Solo2025Noyau
 
     'Requise par le Concepteur Windows Form
 
-    ''' <summary>
-    ''' InitializeComponent has to run before any control on the form is touched.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -159,10 +153,7 @@ Partial Public Class Solo2025Noyau
     'Form remplace la méthode Dispose pour nettoyer la liste des composants.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' Finally makes the base Dispose run even if disposing the components throws.
         Try
-            ' With disposing False the call comes from the finalizer, so managed components are
-            ' left alone.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

@@ -386,10 +386,8 @@ Partial Public Class Solo2025Noyau
             Cscoef = -0.44
             Bscoef = -1.88
 
-            ' Exchanger penalty: Piscine_PuissEchSpe must be non-zero. The "/" operator is
-            ' floating-point, so an Integer 0 does not raise an error.
+            ' Exchanger penalty: Piscine_PuissEchSpe must be non-zero.
             Kp_Piscineh = 1 - (Bcapt(MoisEtudie) * Kcapt(MoisEtudie) / Piscine_PuissEchSpe)
-            ' "/" always yields a floating result, so 3 / 100 is 0.03, not 0.
             Poly_Hydraulique = 1 - ((5 / 100) - (3 / 100 * Bcapt(MoisEtudie))) * (Kcapt(MoisEtudie)) ^ (0.45 + (3 / 100 * Bcapt(MoisEtudie)))
 
         End If
