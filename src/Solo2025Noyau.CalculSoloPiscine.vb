@@ -12,7 +12,6 @@ Partial Public Class Solo2025Noyau
         Dim terme_a As Single
         Dim terme_b As Single
         Dim terme_c As Single
-        Dim FctCorrectionBouclage As Single
         Dim beta As Single
         Dim Cm As Single
         Dim VEquivalent As Single
@@ -104,8 +103,7 @@ Partial Public Class Solo2025Noyau
             X1ECS = 1 + 2 / (Math.Exp(2 * F2(MoisEtudie) ^ 2) - 1) + 0.2 * beta ^ 2
             FECS(MoisEtudie) = Math.Sqrt(1 / X1ECS)
 
-            FctCorrectionBouclage = FECS(MoisEtudie)
-            Poly_Hydraulique = HPc + HPd * FctCorrectionBouclage + HPh * FctCorrectionBouclage ^ 2
+            Poly_Hydraulique = HPc + HPd * FECS(MoisEtudie) + HPh * FECS(MoisEtudie) ^ 2
             Poly_Hydraulique = 1 + HPa * (Bcapt(MoisEtudie) / Kcapt(MoisEtudie)) ^ HPb * Poly_Hydraulique
             ' The correction can push FECS above 1, so it must stay ahead of the clamps below.
             FECS(MoisEtudie) = FECS(MoisEtudie) * Poly_Hydraulique
